@@ -48,6 +48,7 @@ Public Class FormTransfer
 
         ' Constituents are numbered from 1, the list from 0.
         predCon = cmbCons.SelectedIndex + 1
+        owlText = ""
 
 
         'Before anything load the Ks files
@@ -58,6 +59,11 @@ Public Class FormTransfer
             Predict(x - 1)
 
         Next
+
+        FormOWLSResults.MdiParent = FormMain
+        FormOWLSResults.Show()
+        FormOWLSResults.Activate()
+        FormOWLSResults.txtResults.Text = owlText
 
   
     End Sub
@@ -72,6 +78,10 @@ Public Class FormTransfer
         'Get all the fileInfo's from the directory.
         Dim files() As FileInfo = d.GetFiles()
         Dim ext As String
+
+        ' Each load fills KT anew from slot 0.
+        Ki = 0
+        Kmax = UBound(KT)
 
         For Each f In files
 
@@ -156,7 +166,7 @@ Public Class FormTransfer
         ' reading starts at 26.
         l = l - 1
 
-        ReDim PKFile.Ks(numKs)
+        ReDim KT(Ki).Ks(numKs)
 
         'Place everything in the list into the KFile structure. One stuct for each predicted. 
         For i = 1 To numKs
@@ -166,8 +176,8 @@ Public Class FormTransfer
 
         Next i
 
-        PKFile.isDirty = False
-        PKFile.FileName = FileName
+        KT(Ki).isDirty = False
+        KT(Ki).FileName = FileName
 
         Ki = Ki + 1
         ' When the next free slot reaches Kmax, KT grows by 100, keeping loaded sets.
@@ -202,6 +212,8 @@ Public Class FormTransfer
         Next
 
         Call Analyze(PLab, PResults, pStats)
+        owlText = owlText & Path.GetFileName(KT(kx).FileName) & vbTab & "Bias: " & Format(pStats.Bias, "0.0000") & _
+            vbTab & "SEP: " & Format(pStats.SEP, "0.0000") & vbTab & "R2: " & Format(pStats.R2, "0.0000") & vbCrLf
 
 
     End Sub
