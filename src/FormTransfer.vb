@@ -60,6 +60,7 @@ Public Class FormTransfer
 
         Next
 
+        ' An MDI child before it shows: under Mono, one made a child in its Load breaks later dialogs once closed.
         FormOWLSResults.MdiParent = FormMain
         FormOWLSResults.Show()
         FormOWLSResults.Activate()
