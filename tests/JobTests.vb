@@ -40,12 +40,11 @@ Public Class JobTests
         t.Start()
     End Sub
 
-    Private Shared Function LoadSamples() As String
+    Private Shared Sub LoadSamples()
         Dim file As String = Path.Combine(NewFolder(), "samples.csv")
         IO.File.WriteAllText(file, Samples)
         Assert.True(OpenOWLFile(file))
-        Return file
-    End Function
+    End Sub
 
     <Fact>
     Public Sub StartOpensTheMdiMainWindow()
