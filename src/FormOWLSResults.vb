@@ -68,6 +68,9 @@ Public Class FormOWLSResults
 
         e.Graphics.DrawString("" & vbCrLf & vbCrLf & vbCrLf & Mid(PrintOut, h + 1), _
           f, Brushes.Black, MeasureArea, oStringFormat)
+        f.Dispose()
+        fTitle.Dispose()
+        oStringFormat.Dispose()
         ' Remove the six characters of the three leading CrLf pairs, so h becomes the offset of
         ' the first unprinted character.
         h = h + (chars - 6)

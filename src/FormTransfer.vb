@@ -124,6 +124,7 @@ Public Class FormTransfer
         If Val(str) <> numKs - 1 Then
 
             ' A file whose first line is not numKs - 1 is skipped and not counted.
+            recStream.Close()
             Exit Function
 
         End If
@@ -136,6 +137,7 @@ Public Class FormTransfer
             str = recStream.ReadLine
 
         Loop
+        recStream.Close()
 
 
         l = 2
