@@ -24,7 +24,7 @@ Public Class FormOWLSResults
     ''' Offset into PrintOut where the next page starts; it lives across PrintPage calls and is
     ''' reset after the last page.
     ''' </summary>
-    Dim h As Integer
+    Dim PrintOffset As Integer
     Private Sub PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
         Dim f As Font
         Dim fTitle As Font
@@ -57,7 +57,7 @@ Public Class FormOWLSResults
 
         ' Three blank lines keep the body under the title and rule; this string must match the one
         ' drawn below so chars fits what is printed.
-        e.Graphics.MeasureString("" & vbCrLf & vbCrLf & vbCrLf & Mid(PrintOut, h + 1), _
+        e.Graphics.MeasureString("" & vbCrLf & vbCrLf & vbCrLf & Mid(PrintOut, PrintOffset + 1), _
    f, New SizeF(PrintWidth, PrintHeight), _
    oStringFormat, chars, lines)
 
@@ -66,19 +66,19 @@ Public Class FormOWLSResults
         e.Graphics.DrawLine(Pens.Black, LeftMargin, TopMargin + 20, PrintWidth, TopMargin + 20)
 
 
-        e.Graphics.DrawString("" & vbCrLf & vbCrLf & vbCrLf & Mid(PrintOut, h + 1), _
+        e.Graphics.DrawString("" & vbCrLf & vbCrLf & vbCrLf & Mid(PrintOut, PrintOffset + 1), _
           f, Brushes.Black, MeasureArea, oStringFormat)
         f.Dispose()
         fTitle.Dispose()
         oStringFormat.Dispose()
-        ' Remove the six characters of the three leading CrLf pairs, so h becomes the offset of
+        ' Remove the six characters of the three leading CrLf pairs, so PrintOffset becomes the offset of
         ' the first unprinted character.
-        h = h + (chars - 6)
-        If h < PrintOut.Length Then
+        PrintOffset = PrintOffset + (chars - 6)
+        If PrintOffset < PrintOut.Length Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            h = 0
+            PrintOffset = 0
         End If
     End Sub
 End Class
