@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Math
 
 Public Class FormTransfer
 
@@ -72,7 +71,7 @@ Public Class FormTransfer
 
     Private Sub LoadKFiles()
 
-        Dim Filenames As Integer
+        Dim numLoaded As Integer
         Dim d As New DirectoryInfo(TxtKSFile.Text)
         Dim f As FileInfo
 
@@ -92,7 +91,7 @@ Public Class FormTransfer
             If ext = ".ks1" Then
 
                 If OpenKSFile(f.FullName) = True Then
-                    Filenames = Filenames + 1
+                    numLoaded = numLoaded + 1
 
                 End If
 
@@ -118,7 +117,7 @@ Public Class FormTransfer
         Dim recStream As New StreamReader(FileName)
 
         'Read the first line of the KFile to find how many Ks are present. 
-        str = (recStream.ReadLine())
+        str = recStream.ReadLine()
 
         'Check to make sure all that is loaded is the correct.
         If Val(str) <> numKs - 1 Then
